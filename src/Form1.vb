@@ -77,16 +77,14 @@ Public Class Form1
                 objreq.Timeout = 10000
                 objres = objreq.GetResponse
                 wbAd.Navigate(p.Ad_url_horizontal)
-                ' This flag, and the speech engine check below, are reached only when the remote
-                ' ad responds. On the fallback path neither runs.
-                flag_ValueChanged = True
-                If Not p.Check_sapi() Then
-                    Dim warningForm As New frmWarning
-                    warningForm.ShowDialog()
-                End If
             Catch ex As Net.WebException
                 wbAd.Navigate(p.Ad_local_horizontal)
             End Try
+            flag_ValueChanged = True
+            If Not p.Check_sapi() Then
+                Dim warningForm As New frmWarning
+                warningForm.ShowDialog()
+            End If
         Catch ex As Exception
             Dim errorForm As New frmGeneralError
             errorForm.ShowDialog()
@@ -200,7 +198,7 @@ Public Class Form1
         Else
             ' When the flag is False, this call only sets it and runs no query, so the next call
             ' is the first to reach the database. The flag starts False and Form1_Load sets it
-            ' True only after the ad URL responds.
+            ' True.
             flag_ValueChanged = True
         End If
     End Sub

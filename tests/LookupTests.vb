@@ -1,0 +1,40 @@
+Public Class LookupTests
+    Inherits Ui
+
+    Private Function Open_lookup() As Form1
+        Dim home As New frmHome(New Form)
+        home.Show()
+        Click(home.pic_Dict)
+        Return Open(Of Form1)()
+    End Function
+
+    Private Shared Function Listed(ByVal lookup As Form1) As List(Of Data.DataRow)
+        Return CType(lookup.lstMatch.DataSource, Data.DataTable).Rows.Cast(Of Data.DataRow).ToList
+    End Function
+
+    <Fact>
+    Public Sub Typing_lists_prefix_matches_in_id_order_lookup_lists_the_exact_one_and_picking_fills_the_pronunciation()
+        Dim lookup As Form1 = Open_lookup()
+        lookup.txtLookup.Text = "中"
+        Dim rows As List(Of Data.DataRow) = Listed(lookup)
+        Assert.True(rows.Count > 10)
+        Assert.All(rows, Sub(r) Assert.StartsWith("中", r("Chinese").ToString))
+        Assert.Equal(rows.OrderBy(Function(r) CLng(r("ID"))), rows)
+        ' Picking a word writes its details, with the traditional form, and keeps what is spoken.
+        lookup.lstMatch.SelectedIndex = rows.FindIndex(Function(r) r("Chinese").ToString = "中国")
+        Assert.Equal("中国", Field(lookup, "The_pronunciation"))
+
+        lookup.txtLookup.Text = "中国"
+        Click(lookup.btnLookup)
+        Assert.Equal({"中国"}, Listed(lookup).Select(Function(r) r("Chinese").ToString))
+    End Sub
+
+    <Fact>
+    Public Sub An_empty_lookup_box_takes_the_exact_branch()
+        Dim lookup As Form1 = Open_lookup()
+        lookup.txtLookup.Text = "中"
+        lookup.txtLookup.Text = ""
+        Assert.Empty(Listed(lookup))
+    End Sub
+
+End Class

@@ -1,0 +1,42 @@
+Imports System.Reflection
+
+' The windows share one display, so the tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Acts on the windows as a user does, and reads what they keep to themselves. Each test closes
+''' the windows it left open.
+''' </summary>
+Public MustInherit Class Ui
+    Implements IDisposable
+
+    Protected Shared Sub Click(ByVal control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    Protected Shared Function Field(ByVal owner As Object, ByVal name As String) As Object
+        Return owner.GetType.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(owner)
+    End Function
+
+    Protected Shared Function Open(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T).Single
+    End Function
+
+    ' The dictionary row of a word, read straight from the file the program ships.
+    Protected Shared Function Row(ByVal chinese As String) As Data.DataRow
+        Dim table As New Data.DataTable
+        Using connection As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dictionary.db"))
+            Dim command As New Mono.Data.Sqlite.SqliteCommand("select * from dictionary where Chinese = ?", connection)
+            command.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = chinese})
+            Call New Mono.Data.Sqlite.SqliteDataAdapter(command).Fill(table)
+        End Using
+        Return table.Rows(0)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each window As Form In Application.OpenForms.Cast(Of Form).ToList
+            window.Dispose()
+        Next
+    End Sub
+
+End Class
