@@ -45,7 +45,7 @@ Partial Class frmQuiz
         Me.lbl_Title.Font = New System.Drawing.Font("楷体_GB2312", 30.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.lbl_Title.Location = New System.Drawing.Point(129, 78)
         Me.lbl_Title.Name = "lbl_Title"
-        Me.lbl_Title.Size = New System.Drawing.Size(439, 39)
+        Me.lbl_Title.Size = New System.Drawing.Size(439, 48)
         Me.lbl_Title.TabIndex = 0
         '
         'lbl_A

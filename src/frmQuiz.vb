@@ -107,7 +107,9 @@ Public Class frmQuiz
 
     Private Sub lbl_A_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_A.MouseLeave
         Try
-            lbl_A.BorderStyle = BorderStyle.None
+            ' A border change also raises MouseLeave under Mono while the pointer stays over the
+            ' label; clearing the border then would set off MouseEnter again, without end.
+            If Not lbl_A.ClientRectangle.Contains(lbl_A.PointToClient(MousePosition)) Then lbl_A.BorderStyle = BorderStyle.None
 
             Application.DoEvents()
         Catch ex As Exception
@@ -180,7 +182,7 @@ Public Class frmQuiz
 
     Private Sub lbl_B_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_B.MouseLeave
         Try
-            lbl_B.BorderStyle = BorderStyle.None
+            If Not lbl_B.ClientRectangle.Contains(lbl_B.PointToClient(MousePosition)) Then lbl_B.BorderStyle = BorderStyle.None
 
             Application.DoEvents()
         Catch ex As Exception
@@ -253,7 +255,7 @@ Public Class frmQuiz
 
     Private Sub lbl_C_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_C.MouseLeave
         Try
-            lbl_C.BorderStyle = BorderStyle.None
+            If Not lbl_C.ClientRectangle.Contains(lbl_C.PointToClient(MousePosition)) Then lbl_C.BorderStyle = BorderStyle.None
 
             Application.DoEvents()
         Catch ex As Exception
@@ -324,7 +326,7 @@ Public Class frmQuiz
 
     Private Sub lbl_D_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_D.MouseLeave
         Try
-            lbl_D.BorderStyle = BorderStyle.None
+            If Not lbl_D.ClientRectangle.Contains(lbl_D.PointToClient(MousePosition)) Then lbl_D.BorderStyle = BorderStyle.None
 
             Application.DoEvents()
         Catch ex As Exception
@@ -663,7 +665,7 @@ Public Class frmQuiz
 
     Private Sub btn_Next_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Next.MouseLeave
         Try
-            btn_Next.BorderStyle = BorderStyle.None
+            If Not btn_Next.ClientRectangle.Contains(btn_Next.PointToClient(MousePosition)) Then btn_Next.BorderStyle = BorderStyle.None
         Catch ex As Exception
 
             Dim frmerror As New frmGeneralError
