@@ -3,9 +3,7 @@ Public Class BannerTests
 
     <Fact>
     Public Sub Banner_shows_dictionary_rows_and_setting_ok_keeps_the_category_code_while_cancel_leaves_it()
-        Dim home As New frmHome(New Form)
-        home.Show()
-        Click(home.pic_Word)
+        Click(Show_home().pic_Word)
         Dim banner As frmBanner = Open(Of frmBanner)()
         For Each label As Label In {banner.Label2, banner.Label3}
             Dim word As Data.DataRow = Row(Split(label.Text, "    ")(0))

@@ -9,8 +9,7 @@ Public Class CommunityTests
         Dim path As String = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", folder & IO.Path.PathSeparator & path)
         Try
-            Dim home As New frmHome(New Form)
-            home.Show()
+            Dim home As frmHome = Show_home()
             Click(home.pic_Vip)
             Dim waited As Integer = 0
             While (Not IO.File.Exists(log) OrElse IO.File.ReadAllText(log) = "") And waited < 10000

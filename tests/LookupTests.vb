@@ -2,9 +2,7 @@ Public Class LookupTests
     Inherits Ui
 
     Private Function Open_lookup() As Form1
-        Dim home As New frmHome(New Form)
-        home.Show()
-        Click(home.pic_Dict)
+        Click(Show_home().pic_Dict)
         Return Open(Of Form1)()
     End Function
 

@@ -3,9 +3,7 @@ Public Class QuizTests
 
     <Fact>
     Public Sub Key_option_counts_right_another_counts_wrong_and_next_raises_the_number()
-        Dim home As New frmHome(New Form)
-        home.Show()
-        Click(home.pic_Quiz)
+        Click(Show_home().pic_Quiz)
         Dim quiz As frmQuiz = Open(Of frmQuiz)()
         Dim options() As Label = {quiz.lbl_A, quiz.lbl_B, quiz.lbl_C, quiz.lbl_D}
         Dim key As Integer = CInt(Field(quiz, "Key"))

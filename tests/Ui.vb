@@ -18,6 +18,13 @@ Public MustInherit Class Ui
         Return owner.GetType.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(owner)
     End Function
 
+    ' The home window as the start opens it.
+    Protected Shared Function Show_home() As frmHome
+        Dim home As New frmHome(New Form)
+        home.Show()
+        Return home
+    End Function
+
     Protected Shared Function Open(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).Single
     End Function

@@ -32,6 +32,7 @@ Namespace Global.System.Data.OleDb
     Public Class OleDbParameterCollection
         Inherits List(Of OleDbParameter)
 
+        ' OleDbType is System.Data's own enumeration, which Mono has.
         Public Overloads Function Add(ByVal name As String, ByVal type As OleDbType) As OleDbParameter
             Return AddWithValue(name, Nothing)
         End Function
