@@ -17,17 +17,12 @@ Public Class BannerTests
         Assert.Equal("1230", setting.str_Enable)
     End Sub
 
-    ' The dialog is modal, so the user's answer runs from a timer while it is open.
     Private Shared Sub Answer_setting(ByVal banner As frmBanner, ByVal change As Action, ByVal button As Button)
-        Dim answer As New Timer With {.Interval = 300}
-        AddHandler answer.Tick,
-            Sub()
-                answer.Stop()
-                change()
-                Click(button)
-            End Sub
-        answer.Start()
-        Click(banner.btnSetting)
+        Answer(Sub() Click(banner.btnSetting),
+               Sub()
+                   change()
+                   Click(button)
+               End Sub)
     End Sub
 
 End Class

@@ -26,6 +26,27 @@ Public Class QuizTests
         Assert.Equal(151 + (key Mod 4) * 93, quiz.W_flag.Top)
     End Sub
 
+    <Fact>
+    Public Sub Without_espeak_ng_the_quiz_warns_then_shows_its_word_and_four_options()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Dim warned As Boolean
+        Environment.SetEnvironmentVariable("PATH", "/nonexistent")
+        Try
+            Dim home As frmHome = Show_home()
+            Answer(Sub() Click(home.pic_Quiz),
+                   Sub()
+                       warned = True
+                       Click(Open(Of frmWarning)().btnOk)
+                   End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+        Dim quiz As frmQuiz = Open(Of frmQuiz)()
+        Assert.True(warned)
+        Assert.Matches("^1\. .", quiz.lbl_Title.Text)
+        Assert.All({quiz.lbl_A, quiz.lbl_B, quiz.lbl_C, quiz.lbl_D}, Sub(o) Assert.Matches("^[ABCD]\. .", o.Text))
+    End Sub
+
     ' The quiz and the banner each keep a copy of the category check.
     <Theory>
     <InlineData(GetType(frmQuiz), "3", "0030", True)>

@@ -25,6 +25,19 @@ Public MustInherit Class Ui
         Return home
     End Function
 
+    ' A dialog is modal, so the user's answer to it runs from a timer while it is open.
+    Protected Shared Sub Answer(ByVal open As Action, ByVal answer As Action)
+        Dim answering As New Timer With {.Interval = 300}
+        AddHandler answering.Tick,
+            Sub()
+                answering.Stop()
+                answer()
+            End Sub
+        answering.Start()
+        open()
+        answering.Dispose()
+    End Sub
+
     Protected Shared Function Open(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).Single
     End Function

@@ -28,16 +28,20 @@ Public Class SpVoice
     ' 0 to 100, passed on as espeak-ng's amplitude, whose default is 100.
     Public Property Volume As Integer = 100
 
-    ' Without espeak-ng this fails as creating an unregistered COM class does.
+    ' The first espeak-ng on PATH speaks, as a shell would run it. Without one, as SAPI without an
+    ' engine, there are no voices and nothing is spoken.
     Public Sub New()
         For Each folder As String In Environment.GetEnvironmentVariable("PATH").Split(IO.Path.PathSeparator)
-            If IO.File.Exists(IO.Path.Combine(folder, "espeak-ng")) Then Espeak = IO.Path.Combine(folder, "espeak-ng")
+            If IO.File.Exists(IO.Path.Combine(folder, "espeak-ng")) Then
+                Espeak = IO.Path.Combine(folder, "espeak-ng")
+                Exit For
+            End If
         Next
-        If Espeak Is Nothing Then Throw New Runtime.InteropServices.COMException("Class not registered", &H80040154)
     End Sub
 
     Public Function GetVoices(Optional ByVal RequiredAttributes As String = "", Optional ByVal OptionalAttributes As String = "") As List(Of SpObjectToken)
         Dim voices As New List(Of SpObjectToken)
+        If Espeak Is Nothing Then Return voices
         Dim lines() As String = Run("--voices", Nothing, False).StandardOutput.ReadToEnd.Split(ControlChars.Lf)
         ' Each line after the heading reads: priority, language, age/gender, name, file, others.
         For i As Integer = 1 To lines.Length - 1
@@ -48,6 +52,7 @@ Public Class SpVoice
     End Function
 
     Public Sub Speak(ByVal Text As String, Optional ByVal Flags As SpeechVoiceSpeakFlags = SpeechVoiceSpeakFlags.SVSFDefault)
+        If Espeak Is Nothing Then Return
         Dim arguments As String = "-a " & Volume
         If Voice IsNot Nothing Then arguments &= " -v " & Voice.Id.Substring(Voice.Id.LastIndexOf(" ") + 1)
         Run(arguments, Text, Flags = SpeechVoiceSpeakFlags.SVSFDefault)
