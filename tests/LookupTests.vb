@@ -11,16 +11,39 @@ Public Class LookupTests
     End Function
 
     <Fact>
-    Public Sub Typing_lists_prefix_matches_in_id_order_lookup_lists_the_exact_one_and_picking_fills_the_pronunciation()
+    Public Sub Typing_lists_prefix_matches_in_id_order_lookup_lists_the_exact_one_and_picking_shows_and_speaks_the_word()
         Dim lookup As Form1 = Open_lookup()
         lookup.txtLookup.Text = "中"
         Dim rows As List(Of Data.DataRow) = Listed(lookup)
         Assert.True(rows.Count > 10)
         Assert.All(rows, Sub(r) Assert.StartsWith("中", r("Chinese").ToString))
         Assert.Equal(rows.OrderBy(Function(r) CLng(r("ID"))), rows)
-        ' Picking a word writes its details, with the traditional form, and keeps what is spoken.
-        lookup.lstMatch.SelectedIndex = rows.FindIndex(Function(r) r("Chinese").ToString = "中国")
-        Assert.Equal("中国", Field(lookup, "The_pronunciation"))
+
+        ' Picking a word shows its details, and the word is spoken once the page has loaded.
+        Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim spoken As String = IO.Path.Combine(folder, "espeak-ng.log")
+        IO.File.Delete(spoken)
+        Application.DoEvents()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", folder & IO.Path.PathSeparator & path)
+        Try
+            lookup.lstMatch.SelectedIndex = rows.FindIndex(Function(r) r("Chinese").ToString = "中国")
+            Dim waited As Integer = 0
+            While (Not IO.File.Exists(spoken) OrElse IO.File.ReadAllText(spoken) = "") And waited < 10000
+                Application.DoEvents()
+                Threading.Thread.Sleep(100)
+                waited += 100
+            End While
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+        Dim word As Data.DataRow = Row("中国")
+        Dim page As String = lookup.wbDetails.DocumentText
+        Assert.Contains("中國", page)
+        Assert.Contains("&nbsp; " & word("Strokes").ToString & "</font>", page)
+        Assert.Contains("Zhōng guó", page)
+        Assert.Equal(Split(word("English").ToString, ";").Length, Split(page, "<li>").Length - 1)
+        Assert.Equal(word("Pronunciation").ToString, IO.File.ReadAllText(spoken))
 
         lookup.txtLookup.Text = "中国"
         Click(lookup.btnLookup)
