@@ -154,6 +154,9 @@ Public Class frmBanner
                         Highlight()
                     Else
                         Label1.Text = Next_word()
+                        ' Under Mono, Label1, empty until now, comes to the front once it has text;
+                        ' this puts it back behind Label4, the buttons and PictureBox1.
+                        Label1.SendToBack()
                         Label1.Left = Label3.Left + Label3.Width + 50
                         current_pic = 2
                     End If

@@ -17,6 +17,27 @@ Public Class BannerTests
         Assert.Equal("1230", setting.str_Enable)
     End Sub
 
+    <Fact>
+    Public Sub A_word_on_the_label_that_starts_empty_passes_under_the_right_hand_panel()
+        Click(Show_home().pic_Word)
+        Dim banner As frmBanner = Open(Of frmBanner)()
+        ' At the left end, the empty Label1 takes the next word on the next tick.
+        banner.Label1.Left = 0
+        While banner.Label1.Text = ""
+            Application.DoEvents()
+        End While
+        banner.moveTmr.Stop()
+        banner.Label1.Left = banner.Label4.Left
+        For i As Integer = 1 To 5
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Next
+        Using shot As New Bitmap(1, 1), screen As Graphics = Graphics.FromImage(shot)
+            screen.CopyFromScreen(banner.PointToScreen(New Point(banner.Label4.Left + 5, banner.Label1.Top + banner.Label1.Height \ 2)), Point.Empty, shot.Size)
+            Assert.Equal(banner.Label4.BackColor.ToArgb, shot.GetPixel(0, 0).ToArgb)
+        End Using
+    End Sub
+
     Private Shared Sub Answer_setting(ByVal banner As frmBanner, ByVal change As Action, ByVal button As Button)
         Answer(Sub() Click(banner.btnSetting),
                Sub()
