@@ -19,31 +19,17 @@ Public Class LookupTests
         Assert.All(rows, Sub(r) Assert.StartsWith("中", r("Chinese").ToString))
         Assert.Equal(rows.OrderBy(Function(r) CLng(r("ID"))), rows)
 
-        ' Picking a word shows its details, and the word is spoken once the page has loaded.
-        Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim spoken As String = IO.Path.Combine(folder, "espeak-ng.log")
-        IO.File.Delete(spoken)
+        ' Pages still loading finish first. Picking a word shows its details, and the word is spoken
+        ' once the page has loaded.
         Application.DoEvents()
-        Dim path As String = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", folder & IO.Path.PathSeparator & path)
-        Try
-            lookup.lstMatch.SelectedIndex = rows.FindIndex(Function(r) r("Chinese").ToString = "中国")
-            Dim waited As Integer = 0
-            While (Not IO.File.Exists(spoken) OrElse IO.File.ReadAllText(spoken) = "") And waited < 10000
-                Application.DoEvents()
-                Threading.Thread.Sleep(100)
-                waited += 100
-            End While
-        Finally
-            Environment.SetEnvironmentVariable("PATH", path)
-        End Try
+        Dim spoken As String = Noted("espeak-ng", Sub() lookup.lstMatch.SelectedIndex = rows.FindIndex(Function(r) r("Chinese").ToString = "中国"))
         Dim word As Data.DataRow = Row("中国")
         Dim page As String = lookup.wbDetails.DocumentText
         Assert.Contains("中國", page)
         Assert.Contains("&nbsp; " & word("Strokes").ToString & "</font>", page)
         Assert.Contains("Zhōng guó", page)
         Assert.Equal(Split(word("English").ToString, ";").Length, Split(page, "<li>").Length - 1)
-        Assert.Equal(word("Pronunciation").ToString, IO.File.ReadAllText(spoken))
+        Assert.Equal(word("Pronunciation").ToString, spoken)
 
         lookup.txtLookup.Text = "中国"
         Click(lookup.btnLookup)

@@ -38,6 +38,28 @@ Public MustInherit Class Ui
         answering.Dispose()
     End Sub
 
+    ' Runs the step with this folder first on PATH, so that its test doubles (xdg-open, espeak-ng)
+    ' are run, and returns what the named double noted.
+    Protected Shared Function Noted(ByVal double_name As String, ByVal [step] As Action) As String
+        Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim log As String = IO.Path.Combine(folder, double_name & ".log")
+        IO.File.Delete(log)
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", folder & IO.Path.PathSeparator & path)
+        Try
+            [step]()
+            Dim waited As Integer = 0
+            While (Not IO.File.Exists(log) OrElse IO.File.ReadAllText(log) = "") And waited < 10000
+                Application.DoEvents()
+                Threading.Thread.Sleep(100)
+                waited += 100
+            End While
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+        Return IO.File.ReadAllText(log)
+    End Function
+
     Protected Shared Function Open(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).Single
     End Function
