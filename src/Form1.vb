@@ -76,6 +76,7 @@ Public Class Form1
                 objreq = Net.WebRequest.Create(p.Ad_url_horizontal)
                 objreq.Timeout = 10000
                 objres = objreq.GetResponse
+                objres.Close()
                 wbAd.Navigate(p.Ad_url_horizontal)
             Catch ex As Net.WebException
                 wbAd.Navigate(p.Ad_local_horizontal)
@@ -192,6 +193,7 @@ Public Class Form1
             End If
             myDataSet = New DataSet
             oleDbDataAdapter1.Fill(myDataSet, "Dictionary")
+            oleDbConnection1.Close()
             lstMatch.DataSource = myDataSet.Tables("Dictionary")
             lstMatch.DisplayMember = "Chinese"
             lstMatch.ValueMember = "ID"

@@ -5,6 +5,7 @@ Public Class frmBanner
     Private flag_stop As Boolean
     Private current_pic As Integer
     Private rdr As System.Data.OleDb.OleDbDataReader
+    Private conn As System.Data.OleDb.OleDbConnection
     Private P_word As String
     Private incr As Integer = 1
     ''' <summary>
@@ -88,6 +89,7 @@ Public Class frmBanner
             Dim g As Graphics = e.Graphics
             Dim p As New Pen(Color.FromArgb(99, 149, 175), 2)
             g.DrawRectangle(p, Me.Top, Me.Left, Me.Width, Me.Height)
+            p.Dispose()
             Me.Top = 0
             Me.Left = 0
             Me.Width = Screen.PrimaryScreen.Bounds.Width()
@@ -245,22 +247,28 @@ Public Class frmBanner
     Private Function Update_rdr()
         Try
             Dim cmd As New OleDb.OleDbCommand
-            Dim conn As New OleDb.OleDbConnection
             Dim params As New Global_parameters
             Dim _id As Integer = 0
 
+            ' The last word has been read by now, so its reader and connection are closed.
+            If Not rdr Is Nothing Then
+                rdr.Close()
+                conn.Close()
+            End If
+            conn = New OleDb.OleDbConnection
             conn.ConnectionString = params.Conn_str
             conn.Open()
             cmd.Connection = conn
             cmd.CommandType = CommandType.Text
             Randomize()
-            ' Gives an id from 1 to 8297; for example Rnd = 0.5 gives Int(4148.5) + 1 = 4149.
-            _id = CInt(Int(Rnd() * 8297) + 1)
+            ' Gives an id from 1 to 8301; for example Rnd = 0.5 gives Int(4150.5) + 1 = 4151.
+            _id = CInt(Int(Rnd() * 8301) + 1)
             cmd.CommandText = "select * from dictionary where id=" & _id & ";"
             rdr = cmd.ExecuteReader()
             rdr.Read()
-            ' A row whose category is not enabled is replaced by another random id.
-            While Not Category_check(CStr(rdr("Category").ToString), frmsetting.str_Enable)
+            ' A row whose category is not enabled is replaced by another random id, until one is
+            ' enabled. With no category ticked, the first row stays.
+            While Not Category_check(CStr(rdr("Category").ToString), frmsetting.str_Enable) And frmsetting.str_Enable <> "0000"
                 If Not rdr.IsClosed Then
                     rdr.Close()
                 End If
@@ -269,7 +277,6 @@ Public Class frmBanner
                 cmd.CommandText = "select * from dictionary where id=" & _id & ";"
                 rdr = cmd.ExecuteReader()
                 rdr.Read()
-                Exit Function
             End While
         Catch ex As Exception
             moveTmr.Stop()

@@ -285,6 +285,7 @@ Public Class frmHome
                 ' to show. Any WebException, such as a timeout, an unreachable host or an HTTP
                 ' error status, falls back to the local page.
                 Dim resp As System.Net.WebResponse = webRe.GetResponse()
+                resp.Close()
                 Me.web_Ads.Navigate(myGb.Ad_url_vertical)
             Catch err As System.Net.WebException
                 Me.web_Ads.Navigate(myGb.Ad_local_vertical)

@@ -12,6 +12,7 @@ Public Class frmQuiz
     ''' </summary>
     Dim frmsetting As New Setting
     Dim rdr As OleDb.OleDbDataReader
+    Dim cnn As OleDb.OleDbConnection
     Dim Key As Integer
     Dim Quiz_number As Integer
     Dim Correct_number As Integer
@@ -425,9 +426,14 @@ Public Class frmQuiz
     Private Sub Next_one()
         Try
             Dim cmd As New OleDb.OleDbCommand
-            Dim cnn As New OleDb.OleDbConnection
             Dim ConnStr As New Global_parameters
 
+            ' The last option has been read by now, so its reader and connection are closed.
+            If Not rdr Is Nothing Then
+                rdr.Close()
+                cnn.Close()
+            End If
+            cnn = New OleDb.OleDbConnection
             cnn.ConnectionString = ConnStr.Conn_str
             cnn.Open()
             cmd.Connection = cnn
@@ -439,7 +445,7 @@ Public Class frmQuiz
             cmd.CommandText = "select * from dictionary where id=?;"
             cmd.Parameters.AddWithValue("@id", R_id)
             ' rdr is a field because Update_quiz reads the current record's columns right after
-            ' each call; every call replaces it with the reader for the next option.
+            ' each call; every call closes it and replaces it with the reader for the next option.
             rdr = cmd.ExecuteReader
 
             ' The result of Read is not checked, so an id with no row makes the Category lookup
@@ -452,9 +458,8 @@ Public Class frmQuiz
 
                 If Not rdr.IsClosed Then rdr.Close()
                 Randomize()
-                ' This retry draws from 1 to 8297, while the first draw spans 1 to 8301; Int(Rnd()
-                ' * 8297) yields 0 to 8296 before 1 is added.
-                R_id = CInt(Int(Rnd() * 8297) + 1)
+                ' The retry draws from the same 1 to 8301 as the first draw.
+                R_id = CInt(Int(Rnd() * 8301) + 1)
                 cmd.CommandText = "select * from dictionary where id=?;"
                 cmd.Parameters("@id").Value = R_id
                 rdr = cmd.ExecuteReader

@@ -38,6 +38,26 @@ Public Class BannerTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Words_come_from_the_ticked_categories_alone_and_only_the_last_connection_stays_open()
+        Click(Show_home().pic_Word)
+        Dim banner As frmBanner = Open(Of frmBanner)()
+        banner.moveTmr.Stop()
+        Dim setting As Setting = CType(Field(banner, "frmsetting"), Setting)
+        Answer_setting(banner,
+                       Sub()
+                           setting.chkA.Checked = False
+                           setting.chkB.Checked = False
+                           setting.chkD.Checked = False
+                       End Sub, setting.btnOk)
+        Assert.Equal("0030", setting.str_Enable)
+        Dim connections As Integer = Settled_connections()
+        Dim next_word As Reflection.MethodInfo = GetType(frmBanner).GetMethod("Next_word", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim words As List(Of String) = Enumerable.Range(1, 20).Select(Function(i) Split(next_word.Invoke(banner, Nothing), "    ")(0)).ToList
+        Assert.InRange(Open_connections(), 0, connections)
+        Assert.All(words, Sub(word) Assert.Equal("3", Row(word)("Category")))
+    End Sub
+
     Private Shared Sub Answer_setting(ByVal banner As frmBanner, ByVal change As Action, ByVal button As Button)
         Answer(Sub() Click(banner.btnSetting),
                Sub()

@@ -13,6 +13,7 @@ Public Class LookupTests
     <Fact>
     Public Sub Typing_lists_prefix_matches_in_id_order_lookup_lists_the_exact_one_and_picking_shows_and_speaks_the_word()
         Dim lookup As Form1 = Open_lookup()
+        Dim connections As Integer = Settled_connections()
         lookup.txtLookup.Text = "中"
         Dim rows As List(Of Data.DataRow) = Listed(lookup)
         Assert.True(rows.Count > 10)
@@ -34,6 +35,7 @@ Public Class LookupTests
         lookup.txtLookup.Text = "中国"
         Click(lookup.btnLookup)
         Assert.Equal({"中国"}, Listed(lookup).Select(Function(r) r("Chinese").ToString))
+        Assert.InRange(Open_connections(), 0, connections)
     End Sub
 
     <Fact>

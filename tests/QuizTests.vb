@@ -3,6 +3,7 @@ Public Class QuizTests
 
     <Fact>
     Public Sub Key_option_counts_right_another_counts_wrong_and_next_raises_the_number()
+        Dim connections As Integer = Settled_connections()
         Click(Show_home().pic_Quiz)
         Dim quiz As frmQuiz = Open(Of frmQuiz)()
         Dim options() As Label = {quiz.lbl_A, quiz.lbl_B, quiz.lbl_C, quiz.lbl_D}
@@ -24,6 +25,8 @@ Public Class QuizTests
         Assert.Equal("1/2", quiz.lbl_Ratio.Text)
         Assert.True(quiz.W_flag.Visible)
         Assert.Equal(151 + (key Mod 4) * 93, quiz.W_flag.Top)
+        ' Only the last option's connection stays open.
+        Assert.InRange(Open_connections(), 0, connections + 1)
     End Sub
 
     <Fact>

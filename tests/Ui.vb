@@ -67,12 +67,24 @@ Public MustInherit Class Ui
     ' The dictionary row of a word, read straight from the file the program ships.
     Protected Shared Function Row(ByVal chinese As String) As Data.DataRow
         Dim table As New Data.DataTable
-        Using connection As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dictionary.db"))
-            Dim command As New Mono.Data.Sqlite.SqliteCommand("select * from dictionary where Chinese = ?", connection)
+        Using connection As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dictionary.db")),
+              command As New Mono.Data.Sqlite.SqliteCommand("select * from dictionary where Chinese = ?", connection)
             command.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = chinese})
             Call New Mono.Data.Sqlite.SqliteDataAdapter(command).Fill(table)
         End Using
         Return table.Rows(0)
+    End Function
+
+    ' The program's handles on the dictionary file: each open connection holds one.
+    Protected Shared Function Open_connections() As Integer
+        Return IO.Directory.GetFiles("/proc/self/fd").Count(Function(fd) If(Mono.Unix.UnixPath.TryReadLink(fd), "").EndsWith("dictionary.db"))
+    End Function
+
+    ' The same, once the connections that earlier windows left behind have been collected.
+    Protected Shared Function Settled_connections() As Integer
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Return Open_connections()
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose

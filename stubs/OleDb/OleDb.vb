@@ -68,8 +68,12 @@ Namespace Global.System.Data.OleDb
             Me.Connection = connection
         End Sub
 
+        ' The SQLite command is disposed at once, so that it goes when its reader closes and the
+        ' connection can then close the file.
         Public Function ExecuteReader() As OleDbDataReader
-            Return New OleDbDataReader(ToSqlite.ExecuteReader)
+            Using command As Mono.Data.Sqlite.SqliteCommand = ToSqlite()
+                Return New OleDbDataReader(command.ExecuteReader)
+            End Using
         End Function
 
         ' OLE DB binds the parameters to the ? placeholders in order, whatever their names, as
@@ -125,7 +129,9 @@ Namespace Global.System.Data.OleDb
         Public Property SelectCommand As OleDbCommand
 
         Public Function Fill(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
-            Return New Mono.Data.Sqlite.SqliteDataAdapter(SelectCommand.ToSqlite).Fill(dataSet, srcTable)
+            Using command As Mono.Data.Sqlite.SqliteCommand = SelectCommand.ToSqlite
+                Return New Mono.Data.Sqlite.SqliteDataAdapter(command).Fill(dataSet, srcTable)
+            End Using
         End Function
 
     End Class
