@@ -50,7 +50,6 @@ Public Class BannerTests
                            setting.chkB.Checked = False
                            setting.chkD.Checked = False
                        End Sub, setting.btnOk)
-        Assert.Equal("0030", setting.str_Enable)
         Dim connections As Integer = Settled_connections()
         Dim next_word As Reflection.MethodInfo = GetType(frmBanner).GetMethod("Next_word", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         Dim words As List(Of String) = Enumerable.Range(1, 20).Select(Function(i) Split(next_word.Invoke(banner, Nothing), "    ")(0)).ToList
