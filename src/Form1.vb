@@ -1,12 +1,6 @@
-Imports System.Data
-Imports System.Data.SqlClient
 Imports System.Data.OleDb
 Imports System.Web
-Imports System.Windows.Forms
-Imports System.Math
 Public Class Form1
-    Private array_ID() As Integer
-    Private flag_Changed As Boolean = True
     Private CallingForm As Object
 
     ''' <summary>
@@ -67,7 +61,7 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Dim p As New Global_paraMeters
+            Dim p As New Global_parameters
             Try
                 Dim objreq As Net.WebRequest
                 Dim objres As Net.WebResponse
@@ -171,7 +165,7 @@ Public Class Form1
             Dim oleDbSelectCommand1 As OleDbCommand
             Dim myDataSet As DataSet
             Dim oleDbConnection1 As New OleDbConnection
-            Dim p As New Global_paraMeters
+            Dim p As New Global_parameters
             oleDbConnection1.ConnectionString = p.Conn_str
             oleDbConnection1.Open()
             If fuzzy Then
@@ -209,10 +203,10 @@ Public Class Form1
         Dim oleDbConn As New OleDbConnection
         Dim oleDbComm As New OleDbCommand
         Dim p_Name As Pinyin = New Pinyin
-        Dim p As Global_paraMeters
+        Dim p As Global_parameters
         Dim sqlstr As String
         Dim i As Integer
-        p = New Global_paraMeters
+        p = New Global_parameters
         If lstMatch.SelectedItems.Count > 0 Then
             oleDbConn.ConnectionString = p.Conn_str
             oleDbConn.Open()
@@ -222,7 +216,6 @@ Public Class Form1
             ' AddWithValue infers the parameter type from SelectedValue, which is the ID column
             ' set as ValueMember.
             oleDbComm.Parameters.AddWithValue("@id", lstMatch.SelectedValue)
-            flag_Changed = False
             Dim oleDbReader As OleDbDataReader = oleDbComm.ExecuteReader()
             If oleDbReader.HasRows Then
                 ' Only the first row is read. ID is expected to identify a single entry.

@@ -1,12 +1,10 @@
 Option Compare Text
-Imports System.Web
 Public Class frmBanner
     Private frmsetting As Setting
     Private flag_stop As Boolean
     Private current_pic As Integer
     Private rdr As System.Data.OleDb.OleDbDataReader
     Private conn As System.Data.OleDb.OleDbConnection
-    Private P_word As String
     Private incr As Integer = 1
     ''' <summary>
     ''' There is one slot per label, at indices 0 to 2.
