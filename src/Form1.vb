@@ -117,7 +117,7 @@ Public Class Form1
         Try
             ' Closes the calling form rather than this one. CallingForm is late-bound, so whatever
             ' is passed in must have a Close method.
-            CallingForm.close()
+            CallingForm.Close()
         Catch ex As Exception
             Dim errorForm As New frmGeneralError
             errorForm.ShowDialog()
@@ -202,9 +202,9 @@ Public Class Form1
     Private Sub Sel_changed()
         Dim oleDbConn As New OleDbConnection
         Dim oleDbComm As New OleDbCommand
-        Dim p_Name As Pinyin = New Pinyin
+        Dim py As New Pinyin
         Dim p As Global_parameters
-        Dim sqlstr As String
+        Dim html As String
         Dim i As Integer
         p = New Global_parameters
         If lstMatch.SelectedItems.Count > 0 Then
@@ -220,33 +220,33 @@ Public Class Form1
             If oleDbReader.HasRows Then
                 ' Only the first row is read. ID is expected to identify a single entry.
                 oleDbReader.Read()
-                sqlstr = ""
-                sqlstr = sqlstr & " <html>"
-                sqlstr = sqlstr & " "
-                sqlstr = sqlstr & " <head>"
-                sqlstr = sqlstr & " </head>"
-                sqlstr = sqlstr & " "
-                sqlstr = sqlstr & " <body>"
-                sqlstr = sqlstr & " "
-                sqlstr = sqlstr & " <table border='0' width='100%' cellspacing='0' cellpadding='0' height='100%' id='table1'>"
-                sqlstr = sqlstr & " 	<tr>"
-                sqlstr = sqlstr & " 		<td align='center' valign='center' height='31' width='61'>"
-                sqlstr = sqlstr & " 				</td>"
-                sqlstr = sqlstr & " 		<td align='center' valign='bottom' height='31' style='border-left-width: 1px; border-right-width: 1px; border-top-width: 1px; border-bottom-style: solid; border-bottom-width: 1px'>"
-                sqlstr = sqlstr & " 				<font size='2' color='#C0C0C0'>示例汉语 HSK 简明词典</font></td>"
-                sqlstr = sqlstr & " 		<td align='center' valign='center' height='31' width='53'>"
-                sqlstr = sqlstr & " 				</td>"
-                sqlstr = sqlstr & " 	</tr>"
-                sqlstr = sqlstr & " 	<tr>"
-                sqlstr = sqlstr & " 		<td align='center' valign='center' width='61' rowspan='2'>"
-                sqlstr = sqlstr & " 				</td>"
-                sqlstr = sqlstr & " 		<td align='center' valign='top' height='200'>"
-                sqlstr = sqlstr & " 				<table border='0' width='90%' cellspacing='0' cellpadding='0' id='table2' height='145'>"
-                sqlstr = sqlstr & " 					<tr>"
-                sqlstr = sqlstr & " 						<td colspan='2' height='59'>"
-                sqlstr = sqlstr & " 						<table border='0' width='100%' cellspacing='0' cellpadding='0' id='table3' height='59'>"
-                sqlstr = sqlstr & " 							<tr>"
-                sqlstr = sqlstr & " 								<td width='189'><b>"
+                html = ""
+                html = html & " <html>"
+                html = html & " "
+                html = html & " <head>"
+                html = html & " </head>"
+                html = html & " "
+                html = html & " <body>"
+                html = html & " "
+                html = html & " <table border='0' width='100%' cellspacing='0' cellpadding='0' height='100%' id='table1'>"
+                html = html & " 	<tr>"
+                html = html & " 		<td align='center' valign='center' height='31' width='61'>"
+                html = html & " 				</td>"
+                html = html & " 		<td align='center' valign='bottom' height='31' style='border-left-width: 1px; border-right-width: 1px; border-top-width: 1px; border-bottom-style: solid; border-bottom-width: 1px'>"
+                html = html & " 				<font size='2' color='#C0C0C0'>示例汉语 HSK 简明词典</font></td>"
+                html = html & " 		<td align='center' valign='center' height='31' width='53'>"
+                html = html & " 				</td>"
+                html = html & " 	</tr>"
+                html = html & " 	<tr>"
+                html = html & " 		<td align='center' valign='center' width='61' rowspan='2'>"
+                html = html & " 				</td>"
+                html = html & " 		<td align='center' valign='top' height='200'>"
+                html = html & " 				<table border='0' width='90%' cellspacing='0' cellpadding='0' id='table2' height='145'>"
+                html = html & " 					<tr>"
+                html = html & " 						<td colspan='2' height='59'>"
+                html = html & " 						<table border='0' width='100%' cellspacing='0' cellpadding='0' id='table3' height='59'>"
+                html = html & " 							<tr>"
+                html = html & " 								<td width='189'><b>"
                 Dim ChnSize As Integer
                 ' Font size shrinks as the word grows. A word of up to 3 characters gets size 7,
                 ' one of 4 to 6 gets size 6, and anything longer gets size 4.
@@ -257,81 +257,81 @@ Public Class Form1
                 Else
                     ChnSize = 7
                 End If
-                sqlstr = sqlstr & " 								<font face='华文楷体' size='" & ChnSize & "' color='#FF0000'>" & oleDbReader("Chinese").ToString & "</font></b></td>"
-                sqlstr = sqlstr & " 								<td align='right'>"
+                html = html & " 								<font face='华文楷体' size='" & ChnSize & "' color='#FF0000'>" & oleDbReader("Chinese").ToString & "</font></b></td>"
+                html = html & " 								<td align='right'>"
                 ' The traditional form is converted from the stored text with StrConv. Only one
                 ' form comes from the database.
-                sqlstr = sqlstr & " 								<font size='" & ChnSize & "' face='华文楷体' color='#0000FF'>" & StrConv(oleDbReader("Chinese").ToString, vbTraditionalChinese) & "</font></td>"
-                sqlstr = sqlstr & " 							</tr>"
-                sqlstr = sqlstr & " 						</table>"
-                sqlstr = sqlstr & " 						</td>"
-                sqlstr = sqlstr & " 					</tr>"
-                sqlstr = sqlstr & " 					<tr>"
-                sqlstr = sqlstr & " 						<td width='14%'><font size='3'>笔画：</font></td>"
-                sqlstr = sqlstr & " 						<td width='86%'><font size='3' face='simsun'>&nbsp; " & oleDbReader("Strokes").ToString & "</font></td>"
-                sqlstr = sqlstr & " 					</tr>"
-                sqlstr = sqlstr & " 					<tr>"
-                sqlstr = sqlstr & " 						<td width='14%' height='26'><font size='3' face='宋体'>拼音：</font></td>"
-                sqlstr = sqlstr & " 						<td width='86%' height='26'>&nbsp;"
-                sqlstr = sqlstr & " 						<font size='6' face='宋体'>" & p_Name.Convert(oleDbReader("PinYin").ToString) & "</font></td>"
-                sqlstr = sqlstr & " 					</tr>"
-                sqlstr = sqlstr & " 					<tr>"
-                sqlstr = sqlstr & " 						<td width='14%' valign='top' height='35'>"
-                sqlstr = sqlstr & " 						<font size='3'>释义：</font></td>"
-                sqlstr = sqlstr & " 						<td width='86%' valign='top' height='35'>"
-                sqlstr = sqlstr & " 						<ol>"
+                html = html & " 								<font size='" & ChnSize & "' face='华文楷体' color='#0000FF'>" & StrConv(oleDbReader("Chinese").ToString, vbTraditionalChinese) & "</font></td>"
+                html = html & " 							</tr>"
+                html = html & " 						</table>"
+                html = html & " 						</td>"
+                html = html & " " & ChrW(1) & "					</tr>"
+                html = html & " 					<tr>"
+                html = html & " 						<td width='14%'><font size='3'>笔画：</font></td>"
+                html = html & " 						<td width='86%'><font size='3' face='simsun'>&nbsp; " & oleDbReader("Strokes").ToString & "</font></td>"
+                html = html & " 					</tr>"
+                html = html & " 					<tr>"
+                html = html & " 						<td width='14%' height='26'><font size='3' face='宋体'>拼音：</font></td>"
+                html = html & " 						<td width='86%' height='26'>&nbsp;"
+                html = html & " 						<font size='6' face='宋体'>" & py.Convert(oleDbReader("PinYin").ToString) & "</font></td>"
+                html = html & " 					</tr>"
+                html = html & " 					<tr>"
+                html = html & " 						<td width='14%' valign='top' height='35'>"
+                html = html & " 						<font size='3'>释义：</font></td>"
+                html = html & " 						<td width='86%' valign='top' height='35'>"
+                html = html & " 						<ol>"
                 ' Each semicolon-separated meaning becomes one list item. An empty English field
                 ' still yields one empty item, because Split returns a single empty element. A
                 ' limit of -1 means no limit on the number of pieces.
                 Dim aryEng() As String = Split(oleDbReader("English").ToString, ";", -1, CompareMethod.Text)
                 For i = 0 To aryEng.Length - 1
-                    sqlstr = sqlstr & " 							<li><font face='Arial' size='2'>" & aryEng(i) & "</font></li>"
+                    html = html & " 							<li><font face='Arial' size='2'>" & aryEng(i) & "</font></li>"
                 Next i
-                sqlstr = sqlstr & " 						</ol>"
-                sqlstr = sqlstr & " 						</td>"
-                sqlstr = sqlstr & " 					</tr>"
-                sqlstr = sqlstr & " 				</table>"
-                sqlstr = sqlstr & " 				<p></td>"
-                sqlstr = sqlstr & " 		<td align='center' valign='center' width='53' rowspan='2'>"
-                sqlstr = sqlstr & " 				</td>"
-                sqlstr = sqlstr & " 	</tr>"
-                sqlstr = sqlstr & " 	<tr>"
-                sqlstr = sqlstr & " 		<td align='center' valign='top'>"
-                sqlstr = sqlstr & " 				<table border='0' width='90%' cellspacing='0' cellpadding='0' id='table4' height='76'>"
-                sqlstr = sqlstr & " 					<tr>"
-                sqlstr = sqlstr & "						<td valign='top' style='border-left-width: 1px; border-right-width: 1px; border-top-style: solid; border-top-width: 1px; border-bottom-width: 1px'>"
-                sqlstr = sqlstr & "						<p align='justify'><font size='2'>"
-                sqlstr = sqlstr & "						如果上面的内容还是不能让您掌握本词汇的话，您可以到<i><b>用户编辑区</b></i>去看看，那里可能有其它用户提供的关于本词汇的更详细信息。您也可以将您对本词汇的问题和理解发送到用户编辑区与其它用户分享(If"
-                sqlstr = sqlstr & "						the content above is not enough for you to master this"
-                sqlstr = sqlstr & "						word, you may refer to the <i><b>user contribution </b>"
-                sqlstr = sqlstr & "						</i>where users can share their questions, tips and"
-                sqlstr = sqlstr & "						knowledge on this word)</font></p>"
+                html = html & " 						</ol>"
+                html = html & " 						</td>"
+                html = html & " 					</tr>"
+                html = html & " 				</table>"
+                html = html & " 				<p></td>"
+                html = html & " 		<td align='center' valign='center' width='53' rowspan='2'>"
+                html = html & " 				</td>"
+                html = html & " 	</tr>"
+                html = html & " 	<tr>"
+                html = html & " 		<td align='center' valign='top'>"
+                html = html & " 				<table border='0' width='90%' cellspacing='0' cellpadding='0' id='table4' height='76'>"
+                html = html & " 					<tr>"
+                html = html & "						<td valign='top' style='border-left-width: 1px; border-right-width: 1px; border-top-style: solid; border-top-width: 1px; border-bottom-width: 1px'>"
+                html = html & "						<p align='justify'><font size='2'>"
+                html = html & "						如果上面的内容还是不能让您掌握本词汇的话，您可以到<i><b>用户编辑区</b></i>去看看，那里可能有其它用户提供的关于本词汇的更详细信息。您也可以将您对本词汇的问题和理解发送到用户编辑区与其它用户分享(If"
+                html = html & "						the content above is not enough for you to master this"
+                html = html & "						word, you may refer to the <i><b>user contribution </b>"
+                html = html & "						</i>where users can share their questions, tips and"
+                html = html & "						knowledge on this word)</font></p>"
                 ' Domain_name is joined directly before "dict/", so it must end with a path
                 ' separator. The word is URL-encoded, and the id is taken from the list's current
                 ' value.
-                sqlstr = sqlstr & "						<form method='POST' action='" & p.Domain_name & "dict/search.php?id=" & lstMatch.SelectedValue.ToString & "&word=" & HttpUtility.UrlEncode(oleDbReader.Item("Chinese").ToString()) & "' >"
-                sqlstr = sqlstr & "							<p align='right'>"
-                sqlstr = sqlstr & "							<input type='submit' value='用户编辑区(User contribution)' name='B1'></p>"
-                sqlstr = sqlstr & "						</form>"
-                sqlstr = sqlstr & "						</td>"
-                sqlstr = sqlstr & " " & ChrW(1) & "					</tr>"
-                sqlstr = sqlstr & " 				</table>"
-                sqlstr = sqlstr & " 		</td>"
-                sqlstr = sqlstr & " 	</tr>"
-                sqlstr = sqlstr & " 	<tr>"
-                sqlstr = sqlstr & " 		<td align='center' valign='center' height='32' width='61'>"
-                sqlstr = sqlstr & " 				</td>"
-                sqlstr = sqlstr & " 		<td align='center' valign='top' height='32' style='border-left-width: 1px; border-right-width: 1px; border-top-style: solid; border-top-width: 1px; border-bottom-width: 1px'>"
-                sqlstr = sqlstr & " 				<font size='2' color='#C0C0C0'>示例汉语 版权所有</font></td>"
-                sqlstr = sqlstr & " 		<td align='center' valign='center' height='32' width='53'>"
-                sqlstr = sqlstr & " 				</td>"
-                sqlstr = sqlstr & " 	</tr>"
-                sqlstr = sqlstr & " </table>"
-                sqlstr = sqlstr & " "
-                sqlstr = sqlstr & " </body>"
-                sqlstr = sqlstr & " "
-                sqlstr = sqlstr & " </html>"
-                wbDetails.DocumentText = sqlstr
+                html = html & "						<form method='POST' action='" & p.Domain_name & "dict/search.php?id=" & lstMatch.SelectedValue.ToString & "&word=" & HttpUtility.UrlEncode(oleDbReader.Item("Chinese").ToString()) & "' >"
+                html = html & "							<p align='right'>"
+                html = html & "							<input type='submit' value='用户编辑区(User contribution)' name='B1'></p>"
+                html = html & "						</form>"
+                html = html & "						</td>"
+                html = html & " 					</tr>"
+                html = html & " 				</table>"
+                html = html & " 		</td>"
+                html = html & " 	</tr>"
+                html = html & " 	<tr>"
+                html = html & " 		<td align='center' valign='center' height='32' width='61'>"
+                html = html & " 				</td>"
+                html = html & " 		<td align='center' valign='top' height='32' style='border-left-width: 1px; border-right-width: 1px; border-top-style: solid; border-top-width: 1px; border-bottom-width: 1px'>"
+                html = html & " 				<font size='2' color='#C0C0C0'>示例汉语 版权所有</font></td>"
+                html = html & " 		<td align='center' valign='center' height='32' width='53'>"
+                html = html & " 				</td>"
+                html = html & " 	</tr>"
+                html = html & " </table>"
+                html = html & " "
+                html = html & " </body>"
+                html = html & " "
+                html = html & " </html>"
+                wbDetails.DocumentText = html
                 ' DocumentText loads asynchronously, and DocumentCompleted fires only after this
                 ' method returns. Setting the text here still gives the speech handler the new
                 ' word.
@@ -342,8 +342,8 @@ Public Class Form1
         End If
     End Sub
 
-    Private Origional_X As Integer
-    Private Origional_Y As Integer
+    Private Original_X As Integer
+    Private Original_Y As Integer
     ''' <summary>
     ''' The form has no border, so the window is dragged by hand. This records the grab point in
     ''' client coordinates.
@@ -351,8 +351,8 @@ Public Class Form1
     Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                Origional_X = e.X
-                Origional_Y = e.Y
+                Original_X = e.X
+                Original_Y = e.Y
             End If
         Catch ex As Exception
             Dim errorForm As New frmGeneralError
@@ -366,8 +366,8 @@ Public Class Form1
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ' Moving by the offset from the grab point keeps the cursor over the same spot on
                 ' the form during the drag.
-                Me.Left += e.X - Origional_X
-                Me.Top += e.Y - Origional_Y
+                Me.Left += e.X - Original_X
+                Me.Top += e.Y - Original_Y
             End If
         Catch ex As Exception
             Dim errorForm As New frmGeneralError
@@ -381,7 +381,7 @@ Public Class Form1
             ' Hides this form before showing the caller so the two windows are never visible
             ' together. The reference is dropped before this form closes.
             Me.Hide()
-            CallingForm.show()
+            CallingForm.Show()
             CallingForm = Nothing
             Me.Close()
         Catch ex As Exception

@@ -117,7 +117,7 @@ Public Class frmBanner
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Try
             ' This closes the calling form, not the banner.
-            CallingForm.close()
+            CallingForm.Close()
         Catch ex As Exception
             moveTmr.Stop()
             Dim frm_g As New frmGeneralError
@@ -442,7 +442,7 @@ Public Class frmBanner
     Private Sub btnHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHome.Click
         Try
             Me.Hide()
-            CallingForm.show()
+            CallingForm.Show()
             CallingForm = Nothing
             Me.Close()
         Catch ex As Exception

@@ -1,6 +1,6 @@
 Public Class frmGeneralError
 
-    Private Sub btnNoReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         ' End the Mess...
         Application.Exit()
     End Sub

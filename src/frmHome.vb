@@ -6,8 +6,8 @@ Public Class frmHome
     ''' </summary>
     Private CallingForm                                   '存储调用该窗体的前一个窗体对象
 
-    Private Origional_X As Integer                        '存储鼠标按下的起点横坐标
-    Private Origional_Y As Integer                        '存储鼠标按下的起点纵坐标
+    Private Original_X As Integer                        '存储鼠标按下的起点横坐标
+    Private Original_Y As Integer                        '存储鼠标按下的起点纵坐标
 
 
     '初始化函数_调用前一个子程序
@@ -24,8 +24,8 @@ Public Class frmHome
     '单词搜索菜单
     Private Sub pic_Dict_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pic_Dict.Click
         Try
-            Dim frmOrder As New Form1(Me)
-            frmOrder.Show()
+            Dim frmDict As New Form1(Me)
+            frmDict.Show()
 
             ' The form is hidden rather than closed, because closing it would also close
             ' CallingForm.
@@ -230,7 +230,7 @@ Public Class frmHome
         Try
             ' CallingForm has no declared type, so close is resolved at run time. If no caller was
             ' passed, the exception shows the error form and ends the application.
-            CallingForm.close()
+            CallingForm.Close()
         Catch ex As Exception
             Dim err As New frmGeneralError
             err.ShowDialog()
@@ -242,8 +242,8 @@ Public Class frmHome
     '我的生词本
     Private Sub pic_Word_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pic_Word.Click
         Try
-            Dim frmGood As New frmBanner(Me)
-            frmGood.Show()
+            Dim frmWord As New frmBanner(Me)
+            frmWord.Show()
 
             Me.Hide()
         Catch ex As Exception
@@ -341,8 +341,8 @@ Public Class frmHome
                 ' These are client coordinates relative to the form, not screen coordinates. Only
                 ' presses on the form's own background reach this handler, not presses on the
                 ' picture boxes or the browser.
-                Me.Origional_X = e.X        '记录下鼠标按下点的坐标
-                Me.Origional_Y = e.Y
+                Me.Original_X = e.X        '记录下鼠标按下点的坐标
+                Me.Original_Y = e.Y
             End If
         Catch ex As Exception
             Dim err As New frmGeneralError
@@ -362,8 +362,8 @@ Public Class frmHome
                 ' spot under the cursor. For example, pressed at (100, 20) with the pointer now at
                 ' (110, 25) in form coordinates, the form moves 10 right and 5 down, after which
                 ' the pointer is back at (100, 20).
-                Me.Left += e.X - Me.Origional_X
-                Me.Top += e.Y - Me.Origional_Y
+                Me.Left += e.X - Me.Original_X
+                Me.Top += e.Y - Me.Original_Y
             End If
         Catch ex As Exception
             Dim err As New frmGeneralError

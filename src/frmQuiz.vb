@@ -24,8 +24,8 @@ Public Class frmQuiz
     ''' </summary>
     Dim CallingForm As Object '保存上级调用窗体
 
-    Private Origional_X As Integer
-    Private Origional_Y As Integer
+    Private Original_X As Integer
+    Private Original_Y As Integer
 
     '传入调用窗体
     Public Sub New(ByVal caller As Object)
@@ -369,8 +369,8 @@ Public Class frmQuiz
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ' The press point is kept in form coordinates so MouseMove can shift the
                 ' borderless form by how far the cursor has moved from it.
-                Origional_X = e.X
-                Origional_Y = e.Y
+                Original_X = e.X
+                Original_Y = e.Y
             End If
 
         Catch ex As Exception
@@ -407,10 +407,10 @@ Public Class frmQuiz
             lbl_C.BorderStyle = BorderStyle.None
             lbl_D.BorderStyle = BorderStyle.None
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                ' e.X - Origional_X is the drift since the press: pressing at X 100 and moving to
+                ' e.X - Original_X is the drift since the press: pressing at X 100 and moving to
                 ' 110 moves the form 10 pixels right.
-                Me.Left = Me.Left + (e.X - Origional_X)
-                Me.Top = Me.Top + (e.Y - Origional_Y)
+                Me.Left = Me.Left + (e.X - Original_X)
+                Me.Top = Me.Top + (e.Y - Original_Y)
             End If
 
         Catch ex As Exception
@@ -426,7 +426,7 @@ Public Class frmQuiz
     Private Sub Next_one()
         Try
             Dim cmd As New OleDb.OleDbCommand
-            Dim ConnStr As New Global_parameters
+            Dim params As New Global_parameters
 
             ' The last option has been read by now, so its reader and connection are closed.
             If Not rdr Is Nothing Then
@@ -434,7 +434,7 @@ Public Class frmQuiz
                 cnn.Close()
             End If
             cnn = New OleDb.OleDbConnection
-            cnn.ConnectionString = ConnStr.Conn_str
+            cnn.ConnectionString = params.Conn_str
             cnn.Open()
             cmd.Connection = cnn
 
@@ -527,7 +527,7 @@ Public Class frmQuiz
     Private Sub Update_quiz()
         Try
             Dim i As Integer
-            Dim Str As String
+            Dim Pronunciation As String
             Dim spvo As SpeechLib.SpVoice
             spvo = New SpeechLib.SpVoiceClass
 
@@ -542,7 +542,7 @@ Public Class frmQuiz
             lbl_A.Text = "A. " & rdr("English").ToString
             If Key = 1 Then
                 lbl_Title.Text = Quiz_number & ". " & rdr("Chinese").ToString
-                Str = rdr("Pronunciation").ToString
+                Pronunciation = rdr("Pronunciation").ToString
 
             End If
 
@@ -550,7 +550,7 @@ Public Class frmQuiz
             lbl_B.Text = "B. " & rdr("English").ToString
             If Key = 2 Then
                 lbl_Title.Text = Quiz_number & ". " & rdr("Chinese").ToString
-                Str = rdr("Pronunciation").ToString
+                Pronunciation = rdr("Pronunciation").ToString
 
             End If
 
@@ -558,7 +558,7 @@ Public Class frmQuiz
             lbl_C.Text = "C. " & rdr("English").ToString
             If Key = 3 Then
                 lbl_Title.Text = Quiz_number & ". " & rdr("Chinese").ToString
-                Str = rdr("Pronunciation").ToString
+                Pronunciation = rdr("Pronunciation").ToString
 
             End If
 
@@ -567,7 +567,7 @@ Public Class frmQuiz
             lbl_D.Text = "D. " & rdr("English").ToString
             If Key = 4 Then
                 lbl_Title.Text = Quiz_number & ". " & rdr("Chinese").ToString
-                Str = rdr("Pronunciation").ToString
+                Pronunciation = rdr("Pronunciation").ToString
 
             End If
 
@@ -584,7 +584,7 @@ Public Class frmQuiz
                 End If
             Next i
 
-            spvo.Speak(Str, SpeechVoiceSpeakFlags.SVSFDefault)
+            spvo.Speak(Pronunciation, SpeechVoiceSpeakFlags.SVSFDefault)
 
             ' Cleared last, after speech has finished; if anything before this throws, the
             ' application exits instead.
@@ -696,7 +696,7 @@ Public Class frmQuiz
         Try
             ' Closes the form that opened this quiz, not the quiz itself; CallingForm is an
             ' Object, so the call is late-bound and the caller must expose Close.
-            CallingForm.close()
+            CallingForm.Close()
 
 
         Catch ex As Exception
@@ -772,7 +772,7 @@ Public Class frmQuiz
             ' the closed quiz no longer holds it.
             Me.Hide()
 
-            CallingForm.show()
+            CallingForm.Show()
 
             CallingForm = Nothing
 
