@@ -265,7 +265,7 @@ Public Class Form1
                 html = html & " 							</tr>"
                 html = html & " 						</table>"
                 html = html & " 						</td>"
-                html = html & " " & ChrW(1) & "					</tr>"
+                html = html & " 					</tr>"
                 html = html & " 					<tr>"
                 html = html & " 						<td width='14%'><font size='3'>笔画：</font></td>"
                 html = html & " 						<td width='86%'><font size='3' face='simsun'>&nbsp; " & oleDbReader("Strokes").ToString & "</font></td>"

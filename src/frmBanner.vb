@@ -226,7 +226,7 @@ Public Class frmBanner
             If rdr.HasRows Then
                 ' The spoken text comes from the Pronunciation column, kept apart from the
                 ' displayed text.
-                Pronunciations(current_pic - 1) = CStr(rdr("Pronunciation").ToString)
+                Pronunciations(current_pic - 1) = rdr("Pronunciation").ToString
                 ' The label shows the Chinese, the converted pinyin and the English, separated by
                 ' four spaces.
                 Return rdr("Chinese") & "    " & py.Convert(rdr("Pinyin").ToString) & "    " & rdr("English")
@@ -242,7 +242,7 @@ Public Class frmBanner
     End Function
 
 
-    Private Function Update_rdr()
+    Private Sub Update_rdr()
         Try
             Dim cmd As New OleDb.OleDbCommand
             Dim params As New Global_parameters
@@ -266,7 +266,7 @@ Public Class frmBanner
             rdr.Read()
             ' A row whose category is not enabled is replaced by another random id, until one is
             ' enabled. With no category ticked, the first row stays.
-            While Not Category_check(CStr(rdr("Category").ToString), frmsetting.str_Enable) And frmsetting.str_Enable <> "0000"
+            While Not Category_check(rdr("Category").ToString, frmsetting.str_Enable) And frmsetting.str_Enable <> "0000"
                 If Not rdr.IsClosed Then
                     rdr.Close()
                 End If
@@ -282,7 +282,7 @@ Public Class frmBanner
             frm_g.ShowDialog()
             Application.Exit()
         End Try
-    End Function
+    End Sub
     
     Private Sub Pronounce(ByVal The_word As String)
         Try
